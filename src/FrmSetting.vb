@@ -101,7 +101,7 @@ Public Class FrmSetting
     End Sub
     Private Sub CmdBaseFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBaseFolder.Click
         WriteTss("")
-        If txtBaseFolder.Text.Length > 0 Then fbdBaseFolder.SelectedPath = GSP_Start.Base.BuildPath(txtBaseFolder.Text)
+        If txtBaseFolder.Text.Length > 0 Then fbdBaseFolder.SelectedPath = GspStart.Base.BuildPath(txtBaseFolder.Text)
 
         If fbdBaseFolder.ShowDialog() = DialogResult.OK Then
             ' A trailing backslash is added to match the form of the "C:\" reset value.

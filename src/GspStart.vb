@@ -140,9 +140,9 @@ Public Class GspStart
     Private Sub FrmOfbMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Base.GetProjectDirs(ProjectAppDir, ProjectLngDir)
-        ' ExecutablePath is a full file path, so cutting at the last backslash leaves the program
-        ' folder.
-        sAppDir = sAppDir.Substring(0, sAppDir.LastIndexOf("\"))
+        ' ExecutablePath is a full file path, so cutting at the last separator ("\" on Windows,
+        ' "/" under Mono) leaves the program folder.
+        sAppDir = sAppDir.Substring(0, sAppDir.LastIndexOfAny({"\"c, "/"c}))
         ' The user settings subfolder name depends on whether OFB.exe sits beside this program.
         sUsrDir &= IIf(File.Exists(sAppDir & "\OFB.exe"), "\OFB", "\GedcomSerPro")
         Base.DefineDirs_Lng(sAppDir, sUsrDir, ProjectAppDir, ProjectLngDir, sGedIniDir, sLngDir, boIniUsrDir, sGedLng, "g"c)
@@ -774,7 +774,7 @@ Public Class GspStart
             Else
                 MessageBox.Show(Base.InsDat(MessageTexts(5), sNewLic, sFile, "", ""), MessageTexts(0), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-        ElseIf File.Exists(sNewLic) AndAlso sNewLic.LastIndexOf("\") > -1 Then
+        ElseIf File.Exists(sNewLic) AndAlso sNewLic.LastIndexOfAny({"\"c, "/"c}) > -1 Then
             Try
                 File.Copy(sNewLic, sOldLic, True)
                 MessageBox.Show(Base.InsDat(MessageTexts(2), sNewLic, sOldLic, "", ""), MessageTexts(0), MessageBoxButtons.OK, MessageBoxIcon.Information)
