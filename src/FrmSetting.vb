@@ -16,6 +16,8 @@ Public Class FrmSetting
             Dim sw As New IO.StreamWriter(GspStart.sGedIniDir & "\GspSetting.ini", False, System.Text.Encoding.Default)
             sw.WriteLine(PrepSettings())
             sw.Close()
+            ' The saved values are now the stored ones, so closing asks only about later changes.
+            GspStart.sBaseSetOld = PrepSettings()
             tssLabel.Text = Base.InsDat(MessageTexts(23), "GspSetting.ini", "", "", "")
         Catch ex As Exception
             MessageBox.Show(Base.InsDat(BaseMessageTexts(6), "cmdSaveSetting_Click", "New Streamwriter", "", "") & ex.Message & BaseMessageTexts(7), BaseMessageTexts(5), MessageBoxButtons.OK, MessageBoxIcon.Error)

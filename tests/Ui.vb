@@ -12,9 +12,10 @@ Public Module Ui
     Private ReadOnly lExpected As New Queue(Of Action(Of Form))
     Private ReadOnly lOpen As New List(Of Form)
     Private oDialogErr As Exception
+    Private boHung As Boolean
 
     ''' <summary>The bin folder of the tests, holding the program's lng and img folders.</summary>
-    Public ReadOnly BinDir As String = AppDomain.CurrentDomain.BaseDirectory
+    Public ReadOnly BinDir As String = Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location)
 
     Private Function StartUiThread() As Thread
         Dim oThr As New Thread(Sub()
@@ -33,10 +34,10 @@ Public Module Ui
     ''' </summary>
     Public Sub OnUi(ByVal a As Action)
         Dim oErr As Exception = Nothing, oDone As New ManualResetEventSlim
+        If boHung Then Throw New TimeoutException("the UI thread hangs in an earlier test")
         oQueue.Add(Sub()
                        Try
                            lExpected.Clear()
-                           lOpen.Clear()
                            oDialogErr = Nothing
                            Using oTimer As New System.Windows.Forms.Timer With {.Interval = 100}
                                AddHandler oTimer.Tick, AddressOf AnswerDialog
@@ -50,7 +51,8 @@ Public Module Ui
                        End Try
                        oDone.Set()
                    End Sub)
-        If Not oDone.Wait(120000) Then Throw New TimeoutException("UI action hangs")
+        boHung = Not oDone.Wait(60000)
+        If boHung Then Throw New TimeoutException("UI action hangs")
         If oErr IsNot Nothing Then Throw New Exception(oErr.Message, oErr)
     End Sub
 
@@ -64,19 +66,31 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>A handled dialog that closes may open again as a new dialog.</summary>
+    Private Sub Forget(ByVal sender As Object, ByVal e As EventArgs)
+        Dim oFrm As Form = CType(sender, Form)
+        If oFrm.Visible Then Exit Sub
+        lOpen.Remove(oFrm)
+        RemoveHandler oFrm.VisibleChanged, AddressOf Forget
+    End Sub
+
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
-        lOpen.RemoveAll(Function(f) Not f.Visible)
         For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
             Dim oFrm As Form = Application.OpenForms(i)
             If oFrm.Modal AndAlso oFrm.Visible AndAlso Not lOpen.Contains(oFrm) Then
                 lOpen.Add(oFrm)
-                Try
-                    If lExpected.Count = 0 Then Throw New Exception("unexpected dialog " & oFrm.Text & ": " & MsgText(oFrm))
-                    lExpected.Dequeue()(oFrm)
-                Catch ex As Exception
-                    oDialogErr = If(oDialogErr, ex)
-                    oFrm.DialogResult = DialogResult.Cancel
-                End Try
+                AddHandler oFrm.VisibleChanged, AddressOf Forget
+                Dim h As Action(Of Form) = If(lExpected.Count > 0, lExpected.Dequeue(), Nothing)
+                ' The handler runs after this tick, so the dialogs it opens get their ticks.
+                oFrm.BeginInvoke(New Action(Sub()
+                                                Try
+                                                    If h Is Nothing Then Throw New Exception("unexpected dialog " & oFrm.Text & ": " & MsgText(oFrm))
+                                                    h(oFrm)
+                                                Catch ex As Exception
+                                                    oDialogErr = If(oDialogErr, ex)
+                                                    oFrm.DialogResult = DialogResult.Cancel
+                                                End Try
+                                            End Sub))
                 Exit Sub
             End If
         Next
