@@ -45,18 +45,14 @@ Public Class DialogTests
 
     <Fact>
     Public Sub InfoShowsTheFoldersAndTheLicenceInfo()
-        Dim sDir As String = NewProgramDir(), lTexts As New List(Of String)
-        OnUi(Sub()
-                 Expect(Reply(DialogResult.OK, lTexts))
-                 StartWindow(sDir).cmdInfo.PerformClick()
-                 CloseWindow()
-             End Sub)
-        Assert.Equal("Programmordner: " & sDir & vbCrLf & "Ini-Ordner: " & IniDir(sDir) & vbCrLf & vbCrLf & "Keine Lizenz vorhanden.", lTexts(0))
+        Dim sDir As String = NewProgramDir()
+        Assert.Equal("Programmordner: " & sDir & vbCrLf & "Ini-Ordner: " & IniDir(sDir) & vbCrLf & vbCrLf & "Keine Lizenz vorhanden.",
+                     MessageOf(sDir, Function(f) f.cmdInfo))
     End Sub
 
     <Fact>
     Public Sub HelpOpensTheFileOfTheIniFolderElseOfTheProgramFolderElseWarns()
-        Dim sDir As String = NewProgramDir(), lTexts As New List(Of String)
+        Dim sDir As String = NewProgramDir()
         PutRecorder(IniDir(sDir), "GSP-Handbuch-1.pdf")
         PutRecorder(sDir, "GSP-Handbuch-1.pdf")
         OnUi(Sub() StartWindow(sDir).cmdHilfe.PerformClick())
@@ -65,25 +61,15 @@ Public Class DialogTests
         OnUi(Sub() StartWindow(sDir).cmdHilfe.PerformClick())
         Assert.Equal("GSP-Handbuch-1.pdf " & vbLf, Ran(sDir))
         File.Delete(Path.Combine(sDir, "GSP-Handbuch-1.pdf"))
-        OnUi(Sub()
-                 Expect(Reply(DialogResult.OK, lTexts))
-                 StartWindow(sDir).cmdHilfe.PerformClick()
-                 CloseWindow()
-             End Sub)
-        Assert.Equal("Die Hilfedatei ""GSP-Handbuch-1.pdf"" ist im Ordner """ & IniDir(sDir) & """ nicht vorhanden.", lTexts(0))
+        Assert.Equal("Die Hilfedatei ""GSP-Handbuch-1.pdf"" ist im Ordner """ & IniDir(sDir) & """ nicht vorhanden.",
+                     MessageOf(sDir, Function(f) f.cmdHilfe))
     End Sub
 
     <Fact>
     Public Sub HomepageIsTheAddressWithTheLanguageSuffixAndAFailureShowsAnError()
         ' Mono 6.8 can't start a web address (it answers "Cannot find the specified file"), so here the
         ' homepage always takes the error path.
-        Dim sDir As String = NewProgramDir(), lTexts As New List(Of String)
-        OnUi(Sub()
-                 Expect(Reply(DialogResult.OK, lTexts))
-                 StartWindow(sDir).cmdHome.PerformClick()
-                 CloseWindow()
-             End Sub)
-        Assert.StartsWith("Fehler in Browser bei Process.Start(http://127.0.0.1:8088/de/):", lTexts(0))
+        Assert.StartsWith("Fehler in Browser bei Process.Start(http://127.0.0.1:8088/de/):", MessageOf(NewProgramDir(), Function(f) f.cmdHome))
     End Sub
 
 End Class

@@ -25,4 +25,28 @@ Public Class LicenceTests
         Assert.Equal({"LicNam=Anna", "LicKey=111", "LicNam=Bert", "LicKey=222"}, lLines.Skip(1))
     End Sub
 
+    <Fact>
+    Public Sub NameAlreadyThereIsReplacedOnlyOnYesAndCancellingChangesNothing()
+        Dim sDir As String = NewProgramDir(), sLic As String = Path.Combine(IniDir(sDir), "gsp.lic")
+        Dim sNew As String = Path.Combine(sDir, "new.lic"), lTexts As New List(Of String)
+        File.WriteAllLines(sLic, {"// GSP licence", "LicNam=Anna", "LicKey=111"})
+        File.WriteAllLines(sNew, {"// GSP licence", "LicNam=Anna", "LicKey=999"})
+        OnUi(Sub()
+                 Dim oFrm As GspStart = StartWindow(sDir)
+                 Expect(PickFile(sNew), Reply(DialogResult.No, lTexts), Reply(DialogResult.OK, lTexts))
+                 oFrm.cmdLizenz.PerformClick()
+                 Assert.Equal("LicKey=111", File.ReadAllLines(sLic)(2))
+                 Expect(Cancel, Reply(DialogResult.OK, lTexts))
+                 oFrm.cmdLizenz.PerformClick()
+                 Assert.Equal("LicKey=111", File.ReadAllLines(sLic)(2))
+                 Expect(PickFile(sNew), Reply(DialogResult.Yes, lTexts), Reply(DialogResult.OK, lTexts))
+                 oFrm.cmdLizenz.PerformClick()
+                 CloseWindow()
+             End Sub)
+        Assert.Equal("LicKey=999", File.ReadAllLines(sLic)(2))
+        Assert.StartsWith("Die Lizenz ""LicNam=Anna"" ist in", lTexts(0))
+        Assert.Contains("keine neuen Daten", lTexts(1))
+        Assert.Equal("Keine Lizenzdatei gewählt, es wurde nichts geändert.", lTexts(2))
+    End Sub
+
 End Class

@@ -17,6 +17,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ProgramFolderIsTheIniFolderWhenTheUserFolderCannotBeMade()
+        Dim sDir As String = NewProgramDir()
+        Directory.Delete(Path.Combine(sDir, "usr"), True)
+        File.WriteAllText(Path.Combine(sDir, "usr"), "")
+        File.WriteAllText(Path.Combine(sDir, "GspStart.ini"), "20200101;29991231;2")
+        OnUi(Sub()
+                 StartWindow(sDir)
+                 CloseWindow()
+             End Sub)
+        Assert.True(File.Exists(Path.Combine(sDir, "GspSetting.ini")))
+    End Sub
+
+    <Fact>
     Public Sub ReminderMovesTheNextCheckOnOnlyWhenConfirmed()
         Dim sDir As String = NewProgramDir(), sIni As String = Path.Combine(IniDir(sDir), "GspStart.ini")
         For Each boConfirm As Boolean In {False, True}

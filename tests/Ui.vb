@@ -153,6 +153,17 @@ Public Module Ui
         Return IIf(File.Exists(sFile), File.ReadAllText(sFile), "")
     End Function
 
+    ''' <summary>The text of the message box that a click on a start window's button shows.</summary>
+    Public Function MessageOf(ByVal sDir As String, ByVal fButton As Func(Of GspStart, Button)) As String
+        Dim lTexts As New List(Of String)
+        OnUi(Sub()
+                 Expect(Reply(DialogResult.OK, lTexts))
+                 fButton(StartWindow(sDir)).PerformClick()
+                 CloseWindow()
+             End Sub)
+        Return lTexts(0)
+    End Function
+
     ''' <summary>The text of a message box.</summary>
     Public Function MsgText(ByVal oFrm As Form) As String
         Dim oField As Reflection.FieldInfo = oFrm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
