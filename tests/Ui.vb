@@ -11,6 +11,7 @@ Public Module Ui
     Private ReadOnly oThread As Thread = StartUiThread()
     Private ReadOnly lExpected As New Queue(Of Action(Of Form))
     Private ReadOnly lOpen As New List(Of Form)
+    Private ReadOnly lShown As New List(Of Form)
     Private oDialogErr As Exception
     Private boHung As Boolean
 
@@ -79,6 +80,7 @@ Public Module Ui
             Dim oFrm As Form = Application.OpenForms(i)
             If oFrm.Modal AndAlso oFrm.Visible AndAlso Not lOpen.Contains(oFrm) Then
                 lOpen.Add(oFrm)
+                lShown.Add(oFrm)
                 AddHandler oFrm.VisibleChanged, AddressOf Forget
                 Dim h As Action(Of Form) = If(lExpected.Count > 0, lExpected.Dequeue(), Nothing)
                 ' The handler runs after this tick, so the dialogs it opens get their ticks.
@@ -132,8 +134,15 @@ Public Module Ui
         Return oFrm
     End Function
 
-    ''' <summary>Disposes the start window that an earlier test left open.</summary>
+    ''' <summary>
+    ''' Disposes the start window that an earlier test left open, and the dialogs shown: Mono would
+    ''' finalize them at exit, after its GDI+ has ended, and crash.
+    ''' </summary>
     Public Sub CloseWindow()
+        For i As Integer = lShown.Count - 1 To 0 Step -1
+            lShown(i).Dispose()
+        Next
+        lShown.Clear()
         Global.GSP_Start.My.MyProject.Forms.GspStart = Nothing
     End Sub
 
