@@ -21,7 +21,7 @@ Public Class ExtraButtonTests
                  Assert.True(oFrm.cmdSpec3.Font.Bold)
                  Assert.Equal(Color.MediumBlue, oFrm.cmdSpec2.ForeColor)
                  oFrm.cmdSpec3.PerformClick()
-                 oFrm.Dispose()
+                 CloseWindow()
              End Sub)
         Assert.Equal("MyTool.exe -x a" & vbLf, Ran(sDir))
     End Sub
@@ -35,7 +35,7 @@ Public Class ExtraButtonTests
                  Dim oFrm As GspStart = StartWith(sDir, "Tool A;MyTool.exe;g", "Tool B;MyTool.exe;o")
                  Assert.Equal({"Tool A", "Tool B"}, {oFrm.cmdSpec1.Text, oFrm.cmdSpec2.Text})
                  Assert.Equal({Color.Green, Color.Olive}, {oFrm.cmdSpec1.ForeColor, oFrm.cmdSpec2.ForeColor})
-                 oFrm.Dispose()
+                 CloseWindow()
              End Sub)
         Assert.Contains("_start-prog.txt"" hat das ältere Format", lTexts(0))
     End Sub
@@ -50,7 +50,7 @@ Public Class ExtraButtonTests
                  Assert.False(oFrm.cmdSpec1.Visible)
                  Assert.Equal("Mine", oFrm.cmdSpec2.Text)
                  Assert.True(oFrm.cmdSpec2.Font.Italic)
-                 oFrm.Dispose()
+                 CloseWindow()
              End Sub)
     End Sub
 

@@ -16,7 +16,7 @@ Public Class LicenceTests
                  oFrm.cmdLizenz.PerformClick()
                  Assert.EndsWith("Lizenz: Anna, Bert", oFrm.ToolTip1.GetToolTip(oFrm.cmdInfo))
                  Assert.EndsWith("ohne Lizenz", oFrm.Text)
-                 oFrm.Dispose()
+                 CloseWindow()
              End Sub)
         Assert.Contains("wurde nach", lTexts(0))
         Assert.Contains("übernommen", lTexts(1))

@@ -10,7 +10,7 @@ Public Class StartTests
                  Assert.Equal("ged-de.lng", oFrm.lblLng.Text)
                  Assert.Equal("Gedcom Service Programme  -  ohne Lizenz", oFrm.Text)
                  Assert.Equal("Hilfe", oFrm.ToolTip1.GetToolTip(oFrm.cmdHilfe))
-                 oFrm.Dispose()
+                 CloseWindow()
              End Sub)
         Assert.Equal({"// GSP licence", "LicNam=Anna", "LicKey=123"}, File.ReadAllLines(Path.Combine(IniDir(sDir), "gsp.lic")))
         Assert.False(File.Exists(Path.Combine(IniDir(sDir), "ged.lic")))
@@ -42,7 +42,8 @@ Public Class StartTests
                                 oChk.chkNewUpd.Checked = boConfirm
                                 oChk.cmdClose.PerformClick()
                             End Sub)
-                     StartWindow(sDir).Dispose()
+                     StartWindow(sDir)
+                     CloseWindow()
                  End Sub)
             Dim sNext As String = IIf(boConfirm, Today.AddDays(21).ToString("yyyyMMdd"), "20200201")
             Assert.Equal("20200101;" & sNext & ";3", File.ReadAllLines(sIni)(0))
@@ -58,7 +59,7 @@ Public Class StartTests
                  Assert.True(oFrm.cmdGedCon.Visible)
                  Assert.False(oFrm.cmdGedSrt.Visible)
                  oFrm.cmdGedCon.PerformClick()
-                 oFrm.Dispose()
+                 CloseWindow()
              End Sub)
         Assert.Equal("GedcomConv.exe " & vbLf, Ran(sDir))
     End Sub
