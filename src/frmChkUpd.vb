@@ -4,10 +4,6 @@
 ''' </summary>
 Public Class frmChkUpd
 
-    Private Sub CmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
-        Me.Close()
-    End Sub
-
     Private Sub FrmChkUpd_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         GspStart.boCheckUpdate = chkNewUpd.Checked
     End Sub
