@@ -703,10 +703,26 @@ Public Class GspStart
     ''' arguments.
     ''' </summary>
     Private Sub StartProc(idx As Integer)
+        If sSpecBut(idx, 1).StartsWith("http") OrElse Not sSpecBut(idx, 1).ToLower.EndsWith(".exe") Then
+            OpenDoc(sSpecBut(idx, 1))
+            Exit Sub
+        End If
         Dim pShellTask As New Process
         pShellTask.StartInfo.FileName = sSpecBut(idx, 1)
         If sSpecBut(idx, 5).Length > 0 Then pShellTask.StartInfo.Arguments = sSpecBut(idx, 5)
         pShellTask.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Opens a document or web address. Mono finds xdg-open for the shell start of one but never
+    ''' runs it, so on Unix xdg-open is started itself; another program, it needs "/" paths.
+    ''' </summary>
+    Private Sub OpenDoc(sDoc As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & sDoc.Replace("\", "/") & """")
+        Else
+            Process.Start(sDoc)
+        End If
     End Sub
 
     Private Sub CmdHome_Click(sender As Object, e As EventArgs) Handles cmdHome.Click
@@ -714,7 +730,7 @@ Public Class GspStart
         ' file.
         Dim sHome As String = sHomeP & BaseMessageTexts(4)
         Try
-            Process.Start(sHome)
+            OpenDoc(sHome)
         Catch ex As Exception
             MessageBox.Show(Base.InsDat(BaseMessageTexts(6), "Browser", "Process.Start(" & sHome & ")", "", "") & ex.Message,
                             BaseMessageTexts(5), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -728,9 +744,9 @@ Public Class GspStart
         ' warning names only the ini folder.
         Dim sTestDir As String = sAppDir & "\" & sName1, sHelpFile As String = sTempDir & "\" & sName1
         If File.Exists(sHelpFile) Then
-            Process.Start(sHelpFile)
+            OpenDoc(sHelpFile)
         ElseIf File.Exists(sTestDir) Then
-            Process.Start(sTestDir)
+            OpenDoc(sTestDir)
         Else
             MessageBox.Show(Base.InsDat(BaseMessageTexts(1), sName1, sTempDir, "", ""), BaseMessageTexts(0), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If

@@ -52,24 +52,26 @@ Public Class DialogTests
 
     <Fact>
     Public Sub HelpOpensTheFileOfTheIniFolderElseOfTheProgramFolderElseWarns()
-        Dim sDir As String = NewProgramDir()
-        PutRecorder(IniDir(sDir), "GSP-Handbuch-1.pdf")
-        PutRecorder(sDir, "GSP-Handbuch-1.pdf")
+        Dim sDir As String = NewProgramDir(), sBrowser As String = RecordBrowser(sDir)
+        Dim sIniHelp As String = Path.Combine(IniDir(sDir), "GSP-Handbuch-1.pdf"), sAppHelp As String = Path.Combine(sDir, "GSP-Handbuch-1.pdf")
+        File.WriteAllText(sIniHelp, "")
+        File.WriteAllText(sAppHelp, "")
         OnUi(Sub() StartWindow(sDir).cmdHilfe.PerformClick())
-        Assert.Equal("GSP-Handbuch-1.pdf " & vbLf, Ran(IniDir(sDir)))
-        File.Delete(Path.Combine(IniDir(sDir), "GSP-Handbuch-1.pdf"))
+        Assert.Equal("browser.exe " & sIniHelp & vbLf, Ran(sBrowser))
+        File.Delete(sIniHelp)
+        File.Delete(Path.Combine(sBrowser, "ran.txt"))
         OnUi(Sub() StartWindow(sDir).cmdHilfe.PerformClick())
-        Assert.Equal("GSP-Handbuch-1.pdf " & vbLf, Ran(sDir))
-        File.Delete(Path.Combine(sDir, "GSP-Handbuch-1.pdf"))
+        Assert.Equal("browser.exe " & sAppHelp & vbLf, Ran(sBrowser))
+        File.Delete(sAppHelp)
         Assert.Equal("Die Hilfedatei ""GSP-Handbuch-1.pdf"" ist im Ordner """ & IniDir(sDir) & """ nicht vorhanden.",
                      MessageOf(sDir, Function(f) f.cmdHilfe))
     End Sub
 
     <Fact>
-    Public Sub HomepageIsTheAddressWithTheLanguageSuffixAndAFailureShowsAnError()
-        ' Mono 6.8 can't start a web address (it answers "Cannot find the specified file"), so here the
-        ' homepage always takes the error path.
-        Assert.StartsWith("Fehler in Browser bei Process.Start(http://127.0.0.1:8088/de/):", MessageOf(NewProgramDir(), Function(f) f.cmdHome))
+    Public Sub HomepageOpensTheAddressWithTheLanguageSuffix()
+        Dim sDir As String = NewProgramDir(), sBrowser As String = RecordBrowser(sDir)
+        OnUi(Sub() StartWindow(sDir).cmdHome.PerformClick())
+        Assert.Equal("browser.exe http://127.0.0.1:8088/de/" & vbLf, Ran(sBrowser))
     End Sub
 
 End Class

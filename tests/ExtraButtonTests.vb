@@ -9,7 +9,7 @@ Public Class ExtraButtonTests
 
     <Fact>
     Public Sub StartProgFileSetsUpTheButtonsAndAClickStartsTheProgramWithItsArgument()
-        Dim sDir As String = NewProgramDir()
+        Dim sDir As String = NewProgramDir(), sBrowser As String = RecordBrowser(sDir)
         PutRecorder(sDir, "MyTool.exe")
         PutRecorder(sDir, "JoinFam.exe")
         OnUi(Sub()
@@ -21,9 +21,11 @@ Public Class ExtraButtonTests
                  Assert.True(oFrm.cmdSpec3.Font.Bold)
                  Assert.Equal(Color.MediumBlue, oFrm.cmdSpec2.ForeColor)
                  oFrm.cmdSpec3.PerformClick()
+                 oFrm.cmdSpec1.PerformClick()
                  CloseWindow()
              End Sub)
         Assert.Equal("MyTool.exe -x a" & vbLf, Ran(sDir))
+        Assert.Equal("browser.exe http://127.0.0.1:8088/x" & vbLf, Ran(sBrowser))
     End Sub
 
     <Fact>

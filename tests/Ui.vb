@@ -151,6 +151,18 @@ Public Module Ui
         File.Copy(Path.Combine(BinDir, "Recorder.exe"), Path.Combine(sDir, sName), True)
     End Sub
 
+    ''' <summary>
+    ''' Points xdg-open, through BROWSER, at a recorder in the folder's subfolder "browser", and
+    ''' returns that subfolder.
+    ''' </summary>
+    Public Function RecordBrowser(ByVal sDir As String) As String
+        Dim sBrowser As String = Path.Combine(sDir, "browser")
+        Directory.CreateDirectory(sBrowser)
+        PutRecorder(sBrowser, "browser.exe")
+        Environment.SetEnvironmentVariable("BROWSER", "mono " & Path.Combine(sBrowser, "browser.exe"))
+        Return sBrowser
+    End Function
+
     ''' <summary>The lines the recorder wrote in the folder, waiting a while for a started one.</summary>
     Public Function Ran(ByVal sDir As String, Optional ByVal iWaitMs As Integer = 10000) As String
         Dim sFile As String = Path.Combine(sDir, "ran.txt")
