@@ -8,11 +8,19 @@ Public Class UpdateTests
         oPort.Start()
         Dim sPort As String = CType(oPort.LocalEndpoint, IPEndPoint).Port.ToString
         oPort.Stop()
-        Dim oServer As New Threading.Thread(Sub() UpdateServer.UpdateServer.Main({sPort, Path.Combine(BinDir, "files")})) With {.IsBackground = True}
+        Dim sDir As String = NewProgramDir(), lTexts As New List(Of String), lVers As New List(Of String)
+        ' A blank setup, which can't be started, keeps the test away from the End after a started
+        ' one, which would end the test run.
+        Dim sFiles As String = Path.Combine(sDir, "files")
+        Directory.CreateDirectory(sFiles)
+        For Each sFile As String In Directory.GetFiles(Path.Combine(BinDir, "files"))
+            File.Copy(sFile, Path.Combine(sFiles, Path.GetFileName(sFile)))
+        Next
+        File.WriteAllText(Path.Combine(sFiles, "gsp-setup.exe"), "")
+        Dim oServer As New Threading.Thread(Sub() UpdateServer.UpdateServer.Main({sPort, sFiles})) With {.IsBackground = True}
         oServer.Start()
         ' The connection probe's fixed address reaches the stand-in through the proxy setting.
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & sPort)
-        Dim sDir As String = NewProgramDir(), lTexts As New List(Of String), lVers As New List(Of String)
         File.WriteAllText(Path.Combine(sDir, "lng", "Downloadpage.txt"), "http://127.0.0.1:" & sPort)
         File.Copy(Path.Combine(BinDir, "VC_GSP_PC.txt"), Path.Combine(sDir, "VC_GSP_PC.txt"))
         OnUi(Sub()
@@ -30,7 +38,6 @@ Public Class UpdateTests
         Assert.Equal({"GSP-Start                4.2.1     4.2.2", "GedcomSort               2.4.0     2.5.0", "GedcomList               --        1.0.0"}, lVers)
         Assert.True(File.Exists(Path.Combine(IniDir(sDir), "OFB-Handbuch.pdf")))
         Assert.StartsWith(Today.ToString("yyyyMMdd") & ";", File.ReadAllLines(Path.Combine(IniDir(sDir), "GspStart.ini"))(0))
-        ' The setup is a blank placeholder, which Mono refuses to start.
         Assert.Contains("Das Setup """ & Path.Combine(sDir, "temp", "gsp-setup.exe") & """ konnte nicht gestartet werden.", lTexts(0))
     End Sub
 

@@ -1,5 +1,6 @@
-' Test helper: the tests copy this program under a tool's or a help file's name; started, it adds
-' its own file name and its arguments as a line to ran.txt beside itself.
+' Stand-in for the suite's programs, which can't be had here: copied beside GSPStart.exe under a
+' tool's name, or served as gsp-setup.exe, and started, it adds its own file name and its arguments
+' as a line to ran.txt beside itself.
 Module Recorder
 
     Sub Main(ByVal args As String())
