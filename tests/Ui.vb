@@ -105,10 +105,7 @@ Public Module Ui
     Public Function NewProgramDir() As String
         Dim sDir As String = Path.Combine(Path.GetTempPath(), "gsp-" & Guid.NewGuid.ToString("N"))
         For Each sSub As String In {"lng", "img"}
-            Directory.CreateDirectory(Path.Combine(sDir, sSub))
-            For Each sFile As String In Directory.GetFiles(Path.Combine(BinDir, sSub))
-                File.Copy(sFile, Path.Combine(sDir, sSub, Path.GetFileName(sFile)))
-            Next
+            CopyFromBin(sSub, Path.Combine(sDir, sSub))
         Next
         Directory.CreateDirectory(IniDir(sDir))
         Directory.CreateDirectory(Path.Combine(sDir, "temp"))
@@ -116,6 +113,14 @@ Public Module Ui
         Environment.SetEnvironmentVariable("TEMP", Path.Combine(sDir, "temp"))
         Return sDir
     End Function
+
+    ''' <summary>Copies the files of a subfolder of the bin folder into a new folder.</summary>
+    Public Sub CopyFromBin(ByVal sSub As String, ByVal sTarget As String)
+        Directory.CreateDirectory(sTarget)
+        For Each sFile As String In Directory.GetFiles(Path.Combine(BinDir, sSub))
+            File.Copy(sFile, Path.Combine(sTarget, Path.GetFileName(sFile)))
+        Next
+    End Sub
 
     Public Function IniDir(ByVal sDir As String) As String
         Return Path.Combine(sDir, "usr", "GedcomSerPro")

@@ -12,10 +12,7 @@ Public Class UpdateTests
         ' A blank setup, which can't be started, keeps the test away from the End after a started
         ' one, which would end the test run.
         Dim sFiles As String = Path.Combine(sDir, "files")
-        Directory.CreateDirectory(sFiles)
-        For Each sFile As String In Directory.GetFiles(Path.Combine(BinDir, "files"))
-            File.Copy(sFile, Path.Combine(sFiles, Path.GetFileName(sFile)))
-        Next
+        CopyFromBin("files", sFiles)
         File.WriteAllText(Path.Combine(sFiles, "gsp-setup.exe"), "")
         Dim oServer As New Threading.Thread(Sub() UpdateServer.UpdateServer.Main({sPort, sFiles})) With {.IsBackground = True}
         oServer.Start()
