@@ -190,7 +190,8 @@ Public Class frmUpdate
             'Handbücher download
             If boUguide Then
                 GetHandbuch()
-                WriteTss(GspStart.MessageTexts(32))                     'vollständig, fertig
+                'ein fehlgeschlagenes Handbuch bleibt angehakt
+                If Not boUguide Then WriteTss(GspStart.MessageTexts(32)) 'vollständig, fertig
             End If
 
             If boNewVers Then                                           'neue Version vorhanden
@@ -361,7 +362,7 @@ Public Class frmUpdate
                 For ii = 0 To (iOnl - 1)
                     jj = Array.IndexOf(sDbVers, sOnl(0, ii))
                     If jj > -1 Then                         'OK Vers auf dem Server bekannt
-                        If sOnl(1, ii) > sInst(1, jj) Then  'OK Vers auf dem Server größer
+                        If New Version(sOnl(1, ii)) > New Version(sInst(1, jj)) Then  'OK Vers auf dem Server größer
                             lstVers.Items.Add(sOnl(0, ii).PadRight(iLenPgm, " ") & _
                                               sInst(1, jj).PadRight(iLenVers, " ") & _
                                               sOnl(1, ii))

@@ -14,6 +14,9 @@ Public Class UpdateTests
         Dim sFiles As String = Path.Combine(sDir, "files")
         CopyFromBin("files", sFiles)
         File.WriteAllText(Path.Combine(sFiles, "gsp-setup.exe"), "")
+        ' A part going from one digit to two is newer, though it sorts lower as text.
+        Dim sInet As String = Path.Combine(sFiles, "VC_GSP_Inet.txt")
+        File.WriteAllText(sInet, File.ReadAllText(sInet).Replace("GedcomValid;2.2.0", "GedcomValid;2.10.0"))
         Dim oServer As New Threading.Thread(Sub() UpdateServer.UpdateServer.Main({sPort, sFiles})) With {.IsBackground = True}
         oServer.Start()
         ' The connection probe's fixed address reaches the stand-in through the proxy setting.
@@ -32,7 +35,7 @@ Public Class UpdateTests
                  StartWindow(sDir).cmdNewVers.PerformClick()
                  CloseWindow()
              End Sub)
-        Assert.Equal({"GSP-Start                4.2.1     4.2.2", "GedcomSort               2.4.0     2.5.0", "GedcomList               --        1.0.0"}, lVers)
+        Assert.Equal({"GSP-Start                4.2.1     4.2.2", "GedcomSort               2.4.0     2.5.0", "GedcomValid              2.2.0     2.10.0", "GedcomList               --        1.0.0"}, lVers)
         Assert.True(File.Exists(Path.Combine(IniDir(sDir), "OFB-Handbuch.pdf")))
         Assert.StartsWith(Today.ToString("yyyyMMdd") & ";", File.ReadAllLines(Path.Combine(IniDir(sDir), "GspStart.ini"))(0))
         Assert.Contains("Das Setup """ & Path.Combine(sDir, "temp", "gsp-setup.exe") & """ konnte nicht gestartet werden.", lTexts(0))
