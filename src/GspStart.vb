@@ -252,7 +252,7 @@ Public Class GspStart
             oFiR.Close()
             ' The fields are: GED text editor, base folder, log text editor, default file count,
             ' and header-edit flag.
-            Dim lPara As String() = (sInput & ";;;").Split(";"c)
+            Dim lPara As String() = (sInput & ";;;;").Split(";"c)
             SetFrm.txtGedTextEdit.Text = lPara(0)
             ' A base folder of fewer than two characters falls back to C:\.
             If lPara(1).Length > 1 Then
@@ -997,6 +997,7 @@ Public Class GspStart
                 Case Else
                     sFileI = sPic & "fl_ger_82_18.jpg"
             End Select
+            If cmdLang.Image IsNot Nothing Then cmdLang.Image.Dispose()
             cmdLang.Image = Image.FromFile(sFileI)
         Else
             ' No language texts exist yet, so the error text is fixed and in two languages.

@@ -32,13 +32,16 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub StartNormalisesAnIncompleteSettingsFile()
-        Dim sDir As String = NewProgramDir(), sFile As String = Path.Combine(IniDir(sDir), "GspSetting.ini")
-        File.WriteAllText(sFile, "ged.exe;X;;")
-        OnUi(Sub()
-                 StartWindow(sDir)
-                 CloseWindow()
-             End Sub)
-        Assert.Equal("ged.exe;C:\;ged.exe;10;0", File.ReadAllLines(sFile)(0))
+        ' A line of a single field has no separator at all.
+        For Each sLine As String In {"ged.exe;X;;", "ged.exe"}
+            Dim sDir As String = NewProgramDir(), sFile As String = Path.Combine(IniDir(sDir), "GspSetting.ini")
+            File.WriteAllText(sFile, sLine)
+            OnUi(Sub()
+                     StartWindow(sDir)
+                     CloseWindow()
+                 End Sub)
+            Assert.Equal("ged.exe;C:\;ged.exe;10;0", File.ReadAllLines(sFile)(0))
+        Next
     End Sub
 
 End Class
