@@ -33,29 +33,41 @@ Public Class frmUsbTrans
             sSourceIniDir = sGedIniDir
             sSourceLngDir = ""
         End If
-        ' The copy runs on the UI thread; disabling Close keeps the dialog open until it ends.
+        ' The copy runs on the UI thread; disabling Close and Start keeps the dialog open and the
+        ' copy single until it ends.
         cmdEnde.Enabled = False
-        CopyBrarerix2Usb(sSourceDir, sUsbDir)
-        ' Skips a second copy of the same folder when the settings files sit beside the program.
-        If sSourceDir <> sSourceIniDir Then
-            CopyBrarerix2Usb(sSourceIniDir, sUsbDir)
-        End If
-        If sSourceLngDir.Length > 0 Then
-            CopyBrarerix2Usb(sSourceLngDir, sUsbDir & "\lng")
-        End If
-        ' These deletions must follow all copies, which bring over every file, or the copies would
-        ' put the files back.
-        If File.Exists(sUsbDir & "\uninst.exe") Then File.Delete(sUsbDir & "\uninst.exe")
-        Base.DeleteFiles(sUsbDir, "ged-*.lic")
-        ' The licence file stays only when the user ticked the box.
-        If chkLicDat.Checked = False AndAlso File.Exists(sUsbDir & "\gsp.lic") Then File.Delete(sUsbDir & "\gsp.lic")
-        tssLabel.Text = MessageTexts(18)
-        MessageBox.Show(Base.InsDat(MessageTexts(16), sUsbDir, "", "", ""), MessageTexts(15), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        cmdStart.Enabled = False
+        Try
+            CopyBrarerix2Usb(sSourceDir, sUsbDir)
+            ' Skips a second copy of the same folder when the settings files sit beside the
+            ' program.
+            If sSourceDir <> sSourceIniDir Then
+                CopyBrarerix2Usb(sSourceIniDir, sUsbDir)
+            End If
+            If sSourceLngDir.Length > 0 Then
+                CopyBrarerix2Usb(sSourceLngDir, sUsbDir & "\lng")
+            End If
+            ' These deletions must follow all copies, which bring over every file, or the copies
+            ' would put the files back.
+            If File.Exists(sUsbDir & "\uninst.exe") Then File.Delete(sUsbDir & "\uninst.exe")
+            Base.DeleteFiles(sUsbDir, "ged-*.lic")
+            ' The licence file stays only when the user ticked the box.
+            If chkLicDat.Checked = False AndAlso File.Exists(sUsbDir & "\gsp.lic") Then File.Delete(sUsbDir & "\gsp.lic")
+            tssLabel.Text = MessageTexts(18)
+            MessageBox.Show(Base.InsDat(MessageTexts(16), sUsbDir, "", "", ""), MessageTexts(15), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show(Base.InsDat(BaseMessageTexts(6), "CmdStart_Click", "CopyBrarerix2Usb", "", "") & ex.Message & BaseMessageTexts(7), BaseMessageTexts(5), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         ' The licence box is cleared after each run, so it must be ticked again every time.
         chkLicDat.Checked = False
         lblPrbMain.Text = ""
         cmdEnde.Enabled = True
+        cmdStart.Enabled = True
 
+    End Sub
+    Private Sub FrmUsbTrans_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The title-bar close box waits, like Close, until the copy has ended.
+        e.Cancel = Not cmdEnde.Enabled
     End Sub
     Private Sub CmdUsbFold_Click(sender As Object, e As EventArgs) Handles cmdUsbFold.Click
         tssLabel.Text = ""

@@ -16,6 +16,7 @@ Public Class UsbTests
                             oUsb.cmdUsbFold.PerformClick()
                             oUsb.chkLicDat.Checked = boLicence
                             oUsb.cmdStart.PerformClick()
+                            Assert.True(oUsb.cmdEnde.Enabled)
                             oUsb.cmdEnde.PerformClick()
                         End Sub, Cancel, Sub(oFbd As Form) CType(oFbd.AcceptButton, Button).PerformClick(), Reply(DialogResult.OK, lTexts))
                  StartWindow(sDir).cmdUsb.PerformClick()
@@ -42,6 +43,16 @@ Public Class UsbTests
         Dim sDir As String = NewProgramDir()
         File.WriteAllText(Path.Combine(IniDir(sDir), "gsp.lic"), "LicNam=Anna")
         Assert.True(File.Exists(Path.Combine(CopyToUsb(sDir, True, New List(Of String)), "gsp.lic")))
+    End Sub
+
+    <Fact>
+    Public Sub UsbCopyThatFailsShowsTheErrorAndEnablesCloseAgain()
+        Dim sDir As String = NewProgramDir(), lTexts As New List(Of String)
+        ' A file in the way of the copy's folder makes the copy fail.
+        Directory.CreateDirectory(sDir & "-usb")
+        File.WriteAllText(Path.Combine(sDir & "-usb", "GedcomSerPro"), "x")
+        CopyToUsb(sDir, False, lTexts)
+        Assert.StartsWith("Fehler in CmdStart_Click bei CopyBrarerix2Usb:", lTexts(1))
     End Sub
 
 End Class
