@@ -106,8 +106,9 @@ Public Class FrmSetting
         If txtBaseFolder.Text.Length > 0 Then fbdBaseFolder.SelectedPath = GspStart.Base.BuildPath(txtBaseFolder.Text)
 
         If fbdBaseFolder.ShowDialog() = DialogResult.OK Then
-            ' A trailing backslash is added to match the form of the "C:\" reset value.
-            txtBaseFolder.Text = fbdBaseFolder.SelectedPath & "\"
+            ' A trailing backslash is added, where a drive root has none, to match the form of the
+            ' "C:\" reset value.
+            txtBaseFolder.Text = fbdBaseFolder.SelectedPath & IIf(fbdBaseFolder.SelectedPath.EndsWith("\"), "", "\")
             lblBaseFolder.ForeColor = System.Drawing.SystemColors.Highlight
         Else
             WriteTss(BaseMessageTexts(26))
