@@ -137,7 +137,7 @@ Public Class GspStart
 
 #Region " Main Window Events "
 
-    Private Sub FrmOfbMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub GspStart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Base.GetProjectDirs(ProjectAppDir, ProjectLngDir)
         ' ExecutablePath is a full file path, so cutting at the last separator ("\" on Windows,
@@ -739,16 +739,15 @@ Public Class GspStart
 
     Private Sub CmdHilfe_Click(sender As Object, e As EventArgs) Handles cmdHilfe.Click
         Dim sName1 As String = Base.InsDat(BaseMessageTexts(2), 1, "", "", "")
-        Dim sTempDir As String = sGedIniDir
         ' The help file is looked for in the ini folder first, then in the program folder. The
         ' warning names only the ini folder.
-        Dim sTestDir As String = sAppDir & "\" & sName1, sHelpFile As String = sTempDir & "\" & sName1
+        Dim sTestDir As String = sAppDir & "\" & sName1, sHelpFile As String = sGedIniDir & "\" & sName1
         If File.Exists(sHelpFile) Then
             OpenDoc(sHelpFile)
         ElseIf File.Exists(sTestDir) Then
             OpenDoc(sTestDir)
         Else
-            MessageBox.Show(Base.InsDat(BaseMessageTexts(1), sName1, sTempDir, "", ""), BaseMessageTexts(0), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(Base.InsDat(BaseMessageTexts(1), sName1, sGedIniDir, "", ""), BaseMessageTexts(0), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub
 
@@ -988,10 +987,9 @@ Public Class GspStart
         If File.Exists(sFileI) Then
             sFileL = sFileI
             ' The flag image path is the language folder path with "lng" replaced by "img".
-            Dim sPic As String = sLngDir.Replace("lng", "img"), sPnam As String
-            sPnam = sGedLng(0)
+            Dim sPic As String = sLngDir.Replace("lng", "img")
             ' The English file shows the US flag; every other language file shows the German flag.
-            Select Case sPnam
+            Select Case sGedLng(0)
                 Case "ged-en.lng"
                     sFileI = sPic & "fl_usa_82_18.jpg"
                 Case Else
