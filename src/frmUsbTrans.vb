@@ -95,12 +95,12 @@ Public Class frmUsbTrans
     End Sub
     Private Sub CopyAll(source As DirectoryInfo, target As DirectoryInfo)
         If Directory.Exists(target.FullName) = False Then Directory.CreateDirectory(target.FullName)
-        Dim oFiles As Object = source.GetFiles()
+        Dim oFiles As FileInfo() = source.GetFiles()
         Dim iCount As Integer = 0
         lblPrbMain.Text = source.FullName
         ' Lets the label repaint before the copy blocks the UI.
         Application.DoEvents()
-        prbMain.Maximum = CInt(oFiles.length)
+        prbMain.Maximum = oFiles.Length
         prbMain.Value = 0
         ' Copy each file into the new directory. 
         For Each fi As FileInfo In source.GetFiles()
