@@ -388,7 +388,7 @@ Public Class frmUpdate
                 GetVersion(sVers, sOnl)
                 iOnl = sOnl.GetLength(1)
                 If iOnl > 0 Then
-                    For ii = 0 To (Math.Min(8, iOnl) - 1)
+                    For ii = 0 To (Math.Min(iUguide, iOnl) - 1)
                         iIni = ii + iUguideMin
                         sFile = GspStart.sGedIniDir & "\" & sUguideNam(ii)
                         If IO.File.Exists(sFile) Then
